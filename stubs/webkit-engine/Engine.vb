@@ -114,7 +114,8 @@ Public Class Engine
         Throw New NotSupportedException()
     End Sub
 
-    ' Reads the page in the background and hands it to the control on its own thread, unless stopped.
+    ' Reads the page in the background and hands it to the control on its own thread, unless stopped. The
+    ' page's document, empty until then, stands from the start: the control's Url is already its address.
     Private Function Open(ByVal entry As Integer) As Boolean
         Index = entry
         Dim url As String = History(entry)
