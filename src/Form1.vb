@@ -16,7 +16,7 @@ Public Class Form1
 
             For i As Integer = 0 To x.Count - 1
                 If i <= x.Count - 1 Then
-                    If x(i).Name Is Nothing Then
+                    If x(i).Name = "" Then
                         SetValue1(x(i), x(i).Id, dt)
                     Else
                         SetValue1(x(i), x(i).Name, dt)
@@ -53,14 +53,17 @@ Public Class Form1
             Dim dt As New DataTable
             If con.State = ConnectionState.Closed = False Then con.Close()
             con.Open()
-            da.Fill(dt)
-            con.Close()
+            Try
+                da.Fill(dt)
+            Finally
+                con.Close()
+            End Try
             For i As Integer = 0 To dt.Rows.Count - 1
                 ListBox1.Items.Add("( " & i & " )" & dt.Rows(i)("url"))
 
             Next
         Catch ex As Exception
-
+            MessageBox.Show("Error in DATA.mdb file !!")
         End Try
     End Sub
 
@@ -99,7 +102,7 @@ Public Class Form1
             x.SetAttribute("value", dt.Rows(0)("Description"))
         Else
 
-            If ID.ToLower.Contains("key") Or ID.ToLower.Contains("word") Or ID.ToLower.Contains("meta") And x.GetAttribute("readonly") <> "readonly" And x.GetAttribute("readonly") <> "True" Then
+            If (ID.ToLower.Contains("key") Or ID.ToLower.Contains("word") Or ID.ToLower.Contains("meta")) And x.GetAttribute("readonly") <> "readonly" And x.GetAttribute("readonly") <> "True" Then
                 x.SetAttribute("value", dt.Rows(0)("KeyWords"))
             Else
 
@@ -174,7 +177,7 @@ Public Class Form1
             For i As Integer = 0 To x.Count - 1
                 If i <= x.Count - 1 Then
                     If x(i).GetAttribute("type") = "text" Or x(i).GetAttribute("type") = "textarea" Then
-                        If x(i).Name Is Nothing Then
+                        If x(i).Name = "" Then
                             SetValue(x(i), x(i).Id, dt)
                         Else
                             SetValue(x(i), x(i).Name, dt)
@@ -238,7 +241,11 @@ Public Class Form1
             Dim dt As New DataTable
             If con.State = ConnectionState.Closed = False Then con.Close()
             con.Open()
-            da.Fill(dt)
+            Try
+                da.Fill(dt)
+            Finally
+                con.Close()
+            End Try
 
             Return dt
         Catch ex As Exception
@@ -252,7 +259,7 @@ Public Class Form1
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
             If ProgressBar1.Value < 100 Then
-                ProgressBar1.Value += 3
+                ProgressBar1.Value = Math.Min(ProgressBar1.Value + 3, ProgressBar1.Maximum)
                 ProgressBar1.Visible = True
             Else
 

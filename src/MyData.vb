@@ -19,8 +19,11 @@ Public Class MyData
                 com.Parameters.AddWithValue(field, row(field))
             Next
             con.Open()
-            com.ExecuteNonQuery()
-            con.Close()
+            Try
+                com.ExecuteNonQuery()
+            Finally
+                con.Close()
+            End Try
             Me.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message)

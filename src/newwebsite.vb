@@ -10,8 +10,11 @@ Public Class newwebsite
             com.CommandText = "insert into urls (url) values (?)"
             com.Parameters.AddWithValue("url", TextBox1.Text)
             con.Open()
-            com.ExecuteNonQuery()
-            con.Close()
+            Try
+                com.ExecuteNonQuery()
+            Finally
+                con.Close()
+            End Try
             Me.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message)

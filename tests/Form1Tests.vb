@@ -82,7 +82,14 @@ Public Class Form1Tests
         Assert.Equal(url, Main.URL.Text)
         Assert.StartsWith(url, Main.Text)
         Assert.Equal({"name!", "email!", "uname!", "phone!", "password!", "kept"}, Values("input"))
-        Assert.Equal({"description!", Nothing}, Values("textarea"))
+        Assert.Equal({"description!", ""}, Values("textarea"))
+        ' No connection to DATA1.mdb is left open by the fill.
+        Assert.DoesNotContain(Directory.GetFiles("/proc/self/fd"), Function(fd) Mono.Unix.UnixPath.TryReadLink(fd) = Path.Combine(Folder, "DATA1.mdb"))
+        ' A page still loading after 33 ticks is filled once it is done.
+        Main.WebBrowser1.Document.GetElementsByTagName("input")(0).SetAttribute("value", "")
+        Main.ProgressBar1.Value = 99
+        Main.Timer1.Enabled = True
+        Assert.True(WaitFor(Function() Values("input")(0) = "name!"))
     End Sub
 
     <Fact>
@@ -147,7 +154,7 @@ Public Class Form1Tests
         AddWebsites(url)
         Main.Show()
         Main.ListBox1.SelectedIndex = 0
-        WaitFor(Function() Main.WebBrowser1.Document IsNot Nothing AndAlso Values("input")(0) IsNot Nothing)
+        WaitFor(Function() Main.WebBrowser1.Document IsNot Nothing AndAlso Values("input")(0) <> "")
         Return url
     End Function
 

@@ -35,7 +35,9 @@ Public Class OleDbCommand
     Public ReadOnly Property Parameters As New OleDbParameterCollection
 
     Public Function ExecuteNonQuery() As Integer
-        Return Prepared().ExecuteNonQuery()
+        Using command As SqliteCommand = Prepared()
+            Return command.ExecuteNonQuery()
+        End Using
     End Function
 
     ' Parameters bind by position, as OLE DB's ? do, whatever their names.
@@ -58,6 +60,8 @@ End Class
 Public Class OleDbDataAdapter
     Public Property SelectCommand As OleDbCommand
     Public Function Fill(ByVal dataTable As DataTable) As Integer
-        Return New SqliteDataAdapter(SelectCommand.Prepared()).Fill(dataTable)
+        Using command As SqliteCommand = SelectCommand.Prepared()
+            Return New SqliteDataAdapter(command).Fill(dataTable)
+        End Using
     End Function
 End Class

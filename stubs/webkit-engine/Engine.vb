@@ -167,7 +167,7 @@ Public Class Node
     End Function
     Public Function GetAttribute(ByVal name As String) As String Implements IElement.GetAttribute
         Dim attribute As HtmlAttribute = Html.Attributes(name)
-        Return If(attribute Is Nothing, Nothing, attribute.Value)
+        Return If(attribute Is Nothing, "", attribute.Value)
     End Function
     Public Sub SetAttribute(ByVal name As String, ByVal value As String) Implements IElement.SetAttribute
         Html.SetAttributeValue(name, value)
