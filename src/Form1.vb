@@ -258,7 +258,7 @@ Public Class Form1
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
-            If ProgressBar1.Value < 100 Then
+            If ProgressBar1.Value < ProgressBar1.Maximum Then
                 ProgressBar1.Value = Math.Min(ProgressBar1.Value + 3, ProgressBar1.Maximum)
                 ProgressBar1.Visible = True
             Else
@@ -267,7 +267,7 @@ Public Class Form1
             End If
             If WebBrowser1.StatusText = "Done" Then
                 ProgressBar1.Visible = False
-                ProgressBar1.Value = 100
+                ProgressBar1.Value = ProgressBar1.Maximum
                 Try
                     fill_data()
                     fill_data()
