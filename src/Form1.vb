@@ -41,9 +41,8 @@ Public Class Form1
     End Sub
     Public Sub fill_websites()
         Try
-            Dim s As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=DATA1.mdb;Persist Security Info=False"
             Dim con As New OleDbConnection
-            con.ConnectionString = s
+            con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=DATA1.mdb;Persist Security Info=False"
             Dim com As New OleDbCommand
             com.Connection = con
             com.CommandText = "select url from urls"
@@ -170,10 +169,9 @@ Public Class Form1
 
     Public Sub fill_data()
         Try
-            Dim y As HtmlDocument = WebBrowser1.Document
             Dim dt As DataTable = GET_DATA()
             Dim x As HtmlElementCollection
-            x = y.GetElementsByTagName("input")
+            x = WebBrowser1.Document.GetElementsByTagName("input")
             For i As Integer = 0 To x.Count - 1
                 If i <= x.Count - 1 Then
                     If x(i).GetAttribute("type") = "text" Or x(i).GetAttribute("type") = "textarea" Then
@@ -228,9 +226,8 @@ Public Class Form1
     Public Function GET_DATA() As DataTable
         Try
 
-            Dim s As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=DATA1.mdb;Persist Security Info=False"
             Dim con As New OleDbConnection
-            con.ConnectionString = s
+            con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=DATA1.mdb;Persist Security Info=False"
             Dim com As New OleDbCommand
             com.Connection = con
             com.CommandText = "select * from mydata"
