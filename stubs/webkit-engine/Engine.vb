@@ -103,7 +103,7 @@ Public Class Engine
         Throw New NotSupportedException()
     End Sub
     ' The control reloads as it is enabled or disabled (a modal dialog): nothing is drawn, nothing to do.
-    Public Sub Reload(ByVal option1 As ReloadOption) Implements INavigation.Reload : End Sub
+    Public Sub Reload(ByVal reloadOption As ReloadOption) Implements INavigation.Reload : End Sub
     Public Sub NotSupported(ByVal index As Integer) Implements INavigation.Go
         Throw New NotSupportedException()
     End Sub
